@@ -1,0 +1,88 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Class Form1Tests
+    Private Shared Function Piece(ByVal theForm As Form1, ByVal Name As String) As TherePiece
+        Return theForm.theLayout.Pieces.Find(Function(p) p.Name = Name)
+    End Function
+
+    Private Shared Function Row(ByVal theForm As Form1, ByVal Field As String) As DataGridViewRow
+        For Each theRow As DataGridViewRow In theForm.PieceGrid.Rows
+            If CStr(theRow.Cells(0).Value) = Field Then Return theRow
+        Next
+        Return Nothing
+    End Function
+
+    <Fact>
+    Public Sub OpenShowsZonePilotNestedPiecesAndGates()
+        Dim theForm As Form1 = OpenForm("racetrack")
+        Assert.Equal("Test Track", theForm.ZoneList.Items(0).SubItems(1).Text)
+        Assert.Equal("1,2,3", theForm.PilotList.Items(0).SubItems(1).Text)
+        Assert.Equal(3, theForm.TreeView1.Nodes.Count)
+        Dim Flag As TherePiece = Piece(theForm, "Flag")
+        Dim Gate As TherePiece = Piece(theForm, "Gate")
+        Assert.True(Flag.IsAChild)
+        Assert.Same(Gate.PieceTreeNode, Flag.ParentTreeNode)
+        Assert.Same(Flag, Gate.PieceTreeNode.Nodes(0).Tag)
+        Assert.Equal("Flag (Piece0)", Flag.PieceTreeNode.Text)
+        Assert.True(theForm.GatesTextBox.Enabled)
+        Assert.Equal("4,9", theForm.GatesTextBox.Text)
+        Assert.False(OpenForm("plaza").GatesTextBox.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub EditedPieceAndGatesAreSaved()
+        Dim theForm As Form1 = OpenForm("racetrack")
+        Dim Flag As TherePiece = Piece(theForm, "Flag")
+        theForm.ShowPiece(Flag)
+        Assert.Equal("-50", Row(theForm, "PosX").Cells(1).Value)
+        Row(theForm, "Name").Cells(1).Value = "Banner"
+        Assert.True(theForm.EditPiece(Row(theForm, "Name").Index))
+        Row(theForm, "PosX").Cells(1).Value = "12"
+        Assert.True(theForm.EditPiece(Row(theForm, "PosX").Index))
+        Assert.Equal("Banner (Piece0)", Flag.PieceTreeNode.Text)
+        theForm.GatesTextBox.Text = "9,,4"
+        Dim FileName As String = IO.Path.GetTempFileName()
+        theForm.SaveLayout(FileName)
+        Dim Saved As New XmlDocument
+        Saved.Load(FileName)
+        Assert.Equal("Banner", Saved.SelectSingleNode("/Layout/Pieces/Piece0/Name").InnerText)
+        Assert.Equal("12,0,50", Saved.SelectSingleNode("/Layout/Pieces/Piece0/Pos").InnerText)
+        Assert.Equal("9,4,", Saved.SelectSingleNode("/Layout/Logic/race/Gates").InnerText)
+    End Sub
+
+    <Fact>
+    Public Sub NonNumberIsRefusedAndOldValueComesBack()
+        Dim theForm As Form1 = OpenForm("racetrack")
+        theForm.ShowPiece(Piece(theForm, "Flag"))
+        Row(theForm, "Id").Cells(1).Value = "abc"
+        Assert.False(theForm.EditPiece(Row(theForm, "Id").Index))
+        Assert.Equal("7", Row(theForm, "Id").Cells(1).Value)
+        Assert.Equal(7, Piece(theForm, "Flag").Id)
+    End Sub
+
+    <Fact>
+    Public Sub FileThatIsNotALayoutLeavesTheWindowAsItWas()
+        Dim theForm As Form1 = OpenForm("racetrack")
+        Dim Before As ThereLayout = theForm.theLayout
+        Assert.ThrowsAny(Of Exception)(Sub() theForm.OpenLayout(WriteLayout("<Other/>")))
+        Assert.Same(Before, theForm.theLayout)
+        Assert.Equal(3, theForm.TreeView1.Nodes.Count)
+    End Sub
+
+    <Fact>
+    Public Sub SettingsShowsStoredColours()
+        AdvancedLayoutEditorV1Beta.My.MySettings.Default.LVPieceColor = Color.Orange
+        Using theSettings As New Settings1
+            theSettings.Show()
+            Assert.Equal(Color.Orange.ToArgb, theSettings.PieceColor.BackColor.ToArgb)
+            Assert.Equal(AdvancedLayoutEditorV1Beta.My.MySettings.Default.LVGatesColor, theSettings.GatesColor.BackColor)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub HelpShowsItsText()
+        Using theHelp As New Help1
+            Assert.Contains("File > Open", theHelp.RichTextBox1.Text)
+        End Using
+    End Sub
+End Class
