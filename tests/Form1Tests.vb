@@ -80,6 +80,47 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub ColoursComeBackAfterSaving()
+        Dim Settings As AdvancedLayoutEditorV1Beta.My.MySettings = AdvancedLayoutEditorV1Beta.My.MySettings.Default
+        Using theForm As New Form1
+            theForm.Show()
+        End Using
+        Settings.LVBGColor = Color.Khaki
+        Settings.Save()
+        Settings.Reload()
+        Assert.Equal(Color.Khaki.ToArgb, Settings.LVBGColor.ToArgb)
+        Assert.Equal(Color.Silver.ToArgb, Settings.LVGridColor.ToArgb)
+    End Sub
+
+    <Fact>
+    Public Sub LayoutViewDrawsPiecesGatesAndTheSelectedPieceInTheirColours()
+        Dim Settings As AdvancedLayoutEditorV1Beta.My.MySettings = AdvancedLayoutEditorV1Beta.My.MySettings.Default
+        Settings.LVPieceColor = Color.Blue
+        Settings.LVSelectColor = Color.Red
+        Settings.LVGatesColor = Color.Lime
+        Dim theForm As Form1 = OpenForm("racetrack")
+        theForm.layoutView.Location = Point.Empty
+        theForm.layoutView.ClientSize = New Size(220, 220)
+        theForm.ShowPiece(Piece(theForm, "Tree"))
+        ' The pieces stand at -50 and 50 around the origin: 2 pixels a unit, a margin of 10, north up.
+        Using View As New Bitmap(220, 220)
+            theForm.layoutView.DrawToBitmap(View, New Rectangle(0, 0, 220, 220))
+            Assert.Equal(Color.Blue.ToArgb, View.GetPixel(10, 10).ToArgb)
+            Assert.Equal(Color.Lime.ToArgb, View.GetPixel(10, 210).ToArgb)
+            Assert.Equal(Color.Lime.ToArgb, View.GetPixel(210, 10).ToArgb)
+            Assert.Equal(Color.Red.ToArgb, View.GetPixel(210, 210).ToArgb)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Label5ShowsTheWorldCoordinatesUnderThePointer()
+        Dim theForm As Form1 = OpenForm("racetrack")
+        theForm.layoutView.ClientSize = New Size(220, 220)
+        theForm.ShowCoordinates(New Point(10, 10))
+        Assert.Equal("X: " & Format(-50, "0.0") & "  Y: " & Format(50, "0.0"), theForm.Label5.Text)
+    End Sub
+
+    <Fact>
     Public Sub HelpShowsItsText()
         Using theHelp As New Help1
             Assert.Contains("File > Open", theHelp.RichTextBox1.Text)
