@@ -45,10 +45,12 @@ Partial Class Form1
         Me.ValueColumn = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.Label4 = New System.Windows.Forms.Label
         Me.GatesTextBox = New System.Windows.Forms.TextBox
+        Me.CatalogPicture = New System.Windows.Forms.PictureBox
         Me.Label5 = New System.Windows.Forms.Label
         Me.layoutView = New System.Windows.Forms.PictureBox
         Me.MenuStrip1.SuspendLayout()
         CType(Me.PieceGrid, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.CatalogPicture, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.layoutView, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
@@ -221,6 +223,18 @@ Partial Class Form1
         Me.GatesTextBox.Size = New System.Drawing.Size(260, 20)
         Me.GatesTextBox.TabIndex = 9
         '
+        'CatalogPicture
+        '
+        Me.CatalogPicture.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+                    Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.CatalogPicture.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.CatalogPicture.Location = New System.Drawing.Point(318, 430)
+        Me.CatalogPicture.Name = "CatalogPicture"
+        Me.CatalogPicture.Size = New System.Drawing.Size(260, 238)
+        Me.CatalogPicture.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.CatalogPicture.TabIndex = 12
+        Me.CatalogPicture.TabStop = False
+        '
         'Label5
         '
         Me.Label5.AutoSize = True
@@ -248,6 +262,7 @@ Partial Class Form1
         Me.ClientSize = New System.Drawing.Size(1000, 680)
         Me.Controls.Add(Me.Label5)
         Me.Controls.Add(Me.layoutView)
+        Me.Controls.Add(Me.CatalogPicture)
         Me.Controls.Add(Me.GatesTextBox)
         Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.PieceGrid)
@@ -264,6 +279,7 @@ Partial Class Form1
         Me.MenuStrip1.ResumeLayout(False)
         Me.MenuStrip1.PerformLayout()
         CType(Me.PieceGrid, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.CatalogPicture, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.layoutView, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
@@ -292,6 +308,7 @@ Partial Class Form1
     Friend WithEvents ValueColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents GatesTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents CatalogPicture As System.Windows.Forms.PictureBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents layoutView As System.Windows.Forms.PictureBox
 End Class

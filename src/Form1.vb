@@ -1,7 +1,8 @@
 ''' <summary>
 ''' The main window. It opens a layout into a ThereLayout, shows its zone and pilot, lists its
 ''' pieces in the tree, edits the selected piece in the grid, draws the layout in layoutView in the
-''' colours of My.Settings and saves the layout back.
+''' colours of My.Settings, shows the catalog picture of the zone or the selected piece and saves
+''' the layout back.
 ''' </summary>
 Public Class Form1
     ''' <summary>
@@ -19,6 +20,12 @@ Public Class Form1
     ''' </summary>
     Private ViewCenter As PointF
     Private ViewScale As Single
+    ''' <summary>
+    ''' Mono's PictureBox throws when LoadAsync is called before its last load has completed, so a
+    ''' picture asked for meanwhile waits here until LoadCompleted.
+    ''' </summary>
+    Private CatalogLoading As Boolean
+    Private PendingCatalogURL As String
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Mono saves a setting still at its default as an empty value, which reads back as no colour
@@ -71,6 +78,13 @@ Public Class Form1
             theLayout.RaceLogic = New List(Of String)(GatesTextBox.Text.Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries))
             layoutView.Refresh()
         End If
+    End Sub
+
+    Private Sub CatalogPicture_LoadCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles CatalogPicture.LoadCompleted
+        CatalogLoading = False
+        Dim URL As String = PendingCatalogURL
+        PendingCatalogURL = Nothing
+        If URL IsNot Nothing Then ShowCatalogPicture(URL)
     End Sub
 
     Private Sub layoutView_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles layoutView.Paint
@@ -129,6 +143,7 @@ Public Class Form1
         GatesTextBox.Enabled = theLayout.Zone.isRaceZone
         GatesTextBox.Text = String.Join(",", theLayout.RaceLogic.ToArray())
         layoutView.Refresh()
+        ShowCatalogPicture(theLayout.Zone.CatalogImageURL)
     End Sub
 
     ''' <summary>
@@ -149,6 +164,7 @@ Public Class Form1
             PieceGrid.Rows.Add(Field, CStr(GetType(TherePiece).GetField(Field).GetValue(thePiece)))
         Next
         layoutView.Refresh()
+        ShowCatalogPicture(thePiece.CatalogImageURL)
     End Sub
 
     ''' <summary>
@@ -176,6 +192,18 @@ Public Class Form1
         layoutView.Refresh()
         Return True
     End Function
+
+    ''' <summary>
+    ''' Loads a catalog picture into CatalogPicture without holding up the window.
+    ''' </summary>
+    Private Sub ShowCatalogPicture(ByVal URL As String)
+        If CatalogLoading Then
+            PendingCatalogURL = URL
+        Else
+            CatalogLoading = True
+            CatalogPicture.LoadAsync(URL)
+        End If
+    End Sub
 
     ''' <summary>
     ''' Shows in Label5 the world X and Y at a point of layoutView.

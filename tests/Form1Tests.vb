@@ -121,6 +121,20 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub CatalogPictureFollowsTheZoneAndTheSelectedPiece()
+        Dim theForm As Form1 = OpenForm("racetrack")
+        Assert.Equal(theForm.theLayout.Zone.CatalogImageURL, theForm.CatalogPicture.ImageLocation)
+        theForm.ShowPiece(Piece(theForm, "Flag"))
+        ' The piece's picture waits until the zone's has failed to load.
+        Dim Waited As Stopwatch = Stopwatch.StartNew()
+        Do Until theForm.CatalogPicture.ImageLocation.EndsWith("0.jpg") OrElse Waited.ElapsedMilliseconds > 10000
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Assert.Equal("http://webapps.prod.there.com/catalog/media/1024460.jpg", theForm.CatalogPicture.ImageLocation)
+    End Sub
+
+    <Fact>
     Public Sub HelpShowsItsText()
         Using theHelp As New Help1
             Assert.Contains("File > Open", theHelp.RichTextBox1.Text)

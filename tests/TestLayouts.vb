@@ -27,6 +27,8 @@ Module TestLayouts
     End Function
 
     Function OpenForm(ByVal KitType As String) As Form1
+        ' Catalog pictures go to this machine, where nothing listens at port 1, and fail at once.
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:1")
         Dim theForm As New Form1
         theForm.OpenLayout(WriteLayout(LayoutXml(KitType)))
         Return theForm
