@@ -48,6 +48,7 @@ Public Class Form1
     End Sub
 
     Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem.Click
+        If theLayout Is Nothing Then Exit Sub
         SaveFileDialog1.InitialDirectory = IO.Path.GetDirectoryName(LoadedFileName)
         SaveFileDialog1.FileName = IO.Path.GetFileName(LoadedFileName)
         If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
