@@ -119,8 +119,8 @@ Public Class Form1
                 "KitScript", .KitScript, "Hdg", .Hdg, "Pitch", .Pitch)
         End With
         With theLayout.Pilot
-            ShowFields(PilotList, "Pos", .PosX & "," & .PosZ & "," & .PosY, "Hdg", .Hdg, "Pitch", .Pitch, _
-                "relPos", .relPosX & "," & .relPosZ & "," & .relPosY)
+            ShowFields(PilotList, "Pos", String.Format(CultureInfo.InvariantCulture, "{0},{1},{2}", .PosX, .PosZ, .PosY), _
+                "Hdg", .Hdg, "Pitch", .Pitch, "relPos", String.Format(CultureInfo.InvariantCulture, "{0},{1},{2}", .relPosX, .relPosZ, .relPosY))
         End With
         TreeView1.Nodes.Clear()
         For Each thePiece As TherePiece In theLayout.Pieces
@@ -169,9 +169,9 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Puts the value in the grid's row into the selected piece, through the same CDbl and CInt as
-    ''' loadLayout. A value that isn't a number for a number field is refused: the old value comes
-    ''' back and this returns False.
+    ''' Puts the value in the grid's row into the selected piece, through CDbl and CInt in the
+    ''' user's culture, as the grid shows it. A value that isn't a number for a number field is
+    ''' refused: the old value comes back and this returns False.
     ''' </summary>
     Friend Function EditPiece(ByVal RowIndex As Integer) As Boolean
         Dim theRow As DataGridViewRow = PieceGrid.Rows(RowIndex)

@@ -37,11 +37,11 @@ Public Class ThereLayout
                 Case Is = "KitScript"
                     Me.Zone.KitScript = ChildNode.InnerText
                 Case Is = "Hdg"
-                    ' CDbl parses with the current culture's number format, and saveLayout writes
-                    ' numbers back with CStr in the same culture.
-                    Me.Zone.Hdg = CDbl(ChildNode.InnerText)
+                    ' Numbers are read, and saveLayout writes them back, with a dot for the decimal
+                    ' point whatever the current culture.
+                    Me.Zone.Hdg = Double.Parse(ChildNode.InnerText, CultureInfo.InvariantCulture)
                 Case Is = "Pitch"
-                    Me.Zone.Pitch = CDbl(ChildNode.InnerText)
+                    Me.Zone.Pitch = Double.Parse(ChildNode.InnerText, CultureInfo.InvariantCulture)
             End Select
         Next
         ' The zone picture link is fixed, not read from the document.
@@ -53,18 +53,18 @@ Public Class ThereLayout
                     ' Stored order is X,Z,Y, so "10,2,5" gives PosX 10, PosZ 2 and PosY 5. Fewer
                     ' than three values throws.
                     Dim strs() As String = ChildNode.InnerText.Split(CChar(","))
-                    Me.Pilot.PosX = CDbl(strs(0))
-                    Me.Pilot.PosZ = CDbl(strs(1))
-                    Me.Pilot.PosY = CDbl(strs(2))
+                    Me.Pilot.PosX = Double.Parse(strs(0), CultureInfo.InvariantCulture)
+                    Me.Pilot.PosZ = Double.Parse(strs(1), CultureInfo.InvariantCulture)
+                    Me.Pilot.PosY = Double.Parse(strs(2), CultureInfo.InvariantCulture)
                 Case Is = "Hdg"
-                    Me.Pilot.Hdg = CDbl(ChildNode.InnerText)
+                    Me.Pilot.Hdg = Double.Parse(ChildNode.InnerText, CultureInfo.InvariantCulture)
                 Case Is = "Pitch"
-                    Me.Pilot.Pitch = CDbl(ChildNode.InnerText)
+                    Me.Pilot.Pitch = Double.Parse(ChildNode.InnerText, CultureInfo.InvariantCulture)
                 Case Is = "relPos"
                     Dim strs() As String = ChildNode.InnerText.Split(CChar(","))
-                    Me.Pilot.relPosX = CDbl(strs(0))
-                    Me.Pilot.relPosZ = CDbl(strs(1))
-                    Me.Pilot.relPosY = CDbl(strs(2))
+                    Me.Pilot.relPosX = Double.Parse(strs(0), CultureInfo.InvariantCulture)
+                    Me.Pilot.relPosZ = Double.Parse(strs(1), CultureInfo.InvariantCulture)
+                    Me.Pilot.relPosY = Double.Parse(strs(2), CultureInfo.InvariantCulture)
             End Select
         Next
         Dim PiecesNode As XmlNode = LoadedXMLDocument.SelectSingleNode("/Layout/Pieces")
@@ -80,11 +80,11 @@ Public Class ThereLayout
                             thePiece.Version = ChildNode2.InnerText
                         Case Is = "Pos"
                             Dim strs() As String = ChildNode2.InnerText.Split(CChar(","))
-                            thePiece.PosX = CDbl(strs(0))
-                            thePiece.PosZ = CDbl(strs(1))
-                            thePiece.PosY = CDbl(strs(2))
+                            thePiece.PosX = Double.Parse(strs(0), CultureInfo.InvariantCulture)
+                            thePiece.PosZ = Double.Parse(strs(1), CultureInfo.InvariantCulture)
+                            thePiece.PosY = Double.Parse(strs(2), CultureInfo.InvariantCulture)
                         Case Is = "Hdg"
-                            thePiece.Hdg = CDbl(ChildNode2.InnerText)
+                            thePiece.Hdg = Double.Parse(ChildNode2.InnerText, CultureInfo.InvariantCulture)
                         Case Is = "Name"
                             thePiece.Name = ChildNode2.InnerText
                         Case Is = "ClassId"
@@ -139,9 +139,9 @@ Public Class ThereLayout
                         ChildNode.InnerText = thePiece.Version
                     Case Is = "Pos"
                         ' Written back in the same X,Z,Y order loadLayout read.
-                        ChildNode.InnerText = CStr(thePiece.PosX) & "," & CStr(thePiece.PosZ) & "," & CStr(thePiece.PosY)
+                        ChildNode.InnerText = String.Format(CultureInfo.InvariantCulture, "{0},{1},{2}", thePiece.PosX, thePiece.PosZ, thePiece.PosY)
                     Case Is = "Hdg"
-                        ChildNode.InnerText = CStr(thePiece.Hdg)
+                        ChildNode.InnerText = thePiece.Hdg.ToString(CultureInfo.InvariantCulture)
                     Case Is = "Name"
                         ChildNode.InnerText = thePiece.Name
                     Case Is = "ClassId"

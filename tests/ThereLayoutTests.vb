@@ -10,6 +10,19 @@ Public Class ThereLayoutTests
         Assert.Equal(50, theLayout.Pieces(0).PosY)
         Assert.Equal(0, theLayout.Pieces(0).PosZ)
         Assert.Equal(New String() {"4", "9"}, theLayout.RaceLogic.ToArray())
+        ' The file's decimal point is a dot in a culture that writes a comma, on load and on save.
+        Dim OldCulture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            theDocument.LoadXml(LayoutXml("racetrack").Replace("-50,0,50", "-50.5,0,50"))
+            theLayout = New ThereLayout
+            theLayout.loadLayout(theDocument)
+            Assert.Equal(-50.5, theLayout.Pieces(0).PosX)
+            theLayout.saveLayout(theDocument)
+            Assert.Equal("-50.5,0,50", theDocument.SelectSingleNode("/Layout/Pieces/Piece0/Pos").InnerText)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = OldCulture
+        End Try
     End Sub
 
     <Fact>
