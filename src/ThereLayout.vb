@@ -22,7 +22,7 @@ Public Class ThereLayout
                 Case Is = "Doid"
                     Me.Zone.Doid = ChildNode.InnerText
                 Case Is = "Name"
-                    Me.Zone.Name = ChildNode.InnerText.ToString
+                    Me.Zone.Name = ChildNode.InnerText
                 Case Is = "Location"
                     Me.Zone.Location = ChildNode.InnerText
                 Case Is = "KitType"
@@ -52,7 +52,7 @@ Public Class ThereLayout
                 Case Is = "Pos"
                     ' Stored order is X,Z,Y, so "10,2,5" gives PosX 10, PosZ 2 and PosY 5. Fewer
                     ' than three values throws.
-                    Dim strs() As String = ChildNode.InnerText.Split(CChar(","))
+                    Dim strs() As String = ChildNode.InnerText.Split(","c)
                     Me.Pilot.PosX = Double.Parse(strs(0), CultureInfo.InvariantCulture)
                     Me.Pilot.PosZ = Double.Parse(strs(1), CultureInfo.InvariantCulture)
                     Me.Pilot.PosY = Double.Parse(strs(2), CultureInfo.InvariantCulture)
@@ -61,7 +61,7 @@ Public Class ThereLayout
                 Case Is = "Pitch"
                     Me.Pilot.Pitch = Double.Parse(ChildNode.InnerText, CultureInfo.InvariantCulture)
                 Case Is = "relPos"
-                    Dim strs() As String = ChildNode.InnerText.Split(CChar(","))
+                    Dim strs() As String = ChildNode.InnerText.Split(","c)
                     Me.Pilot.relPosX = Double.Parse(strs(0), CultureInfo.InvariantCulture)
                     Me.Pilot.relPosZ = Double.Parse(strs(1), CultureInfo.InvariantCulture)
                     Me.Pilot.relPosY = Double.Parse(strs(2), CultureInfo.InvariantCulture)
@@ -79,7 +79,7 @@ Public Class ThereLayout
                         Case Is = "Version"
                             thePiece.Version = ChildNode2.InnerText
                         Case Is = "Pos"
-                            Dim strs() As String = ChildNode2.InnerText.Split(CChar(","))
+                            Dim strs() As String = ChildNode2.InnerText.Split(","c)
                             thePiece.PosX = Double.Parse(strs(0), CultureInfo.InvariantCulture)
                             thePiece.PosZ = Double.Parse(strs(1), CultureInfo.InvariantCulture)
                             thePiece.PosY = Double.Parse(strs(2), CultureInfo.InvariantCulture)
@@ -117,7 +117,7 @@ Public Class ThereLayout
                 ' The gate list ends with a comma, so Split leaves an empty last entry that
                 ' RemoveAt drops: "4,9," gives 4 and 9. A missing Gates node is swallowed and
                 ' leaves RaceLogic empty.
-                Me.RaceLogic.AddRange(LogicNode.InnerText.Split(CChar(",")))
+                Me.RaceLogic.AddRange(LogicNode.InnerText.Split(","c))
                 Me.RaceLogic.RemoveAt(Me.RaceLogic.Count - 1)
             Catch
             End Try
