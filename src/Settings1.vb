@@ -21,8 +21,7 @@ Public Class Settings1
         ' ColorDialog1 is shared by every swatch and keeps its last Color, so it opens on the
         ' colour picked most recently, not on this swatch's colour. Cancelling leaves the swatch,
         ' the setting and the view unchanged.
-        Dim sCancelCheck As DialogResult = ColorDialog1.ShowDialog()
-        If sCancelCheck = Windows.Forms.DialogResult.OK Then
+        If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             BackgroundColor.BackColor = ColorDialog1.Color
             My.Settings.LVBGColor = ColorDialog1.Color
             ' Form1 is the default form instance. The setting is stored before Refresh so a
@@ -35,8 +34,7 @@ Public Class Settings1
     End Sub
 
     Private Sub PieceColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PieceColor.Click
-        Dim sCancelCheck As DialogResult = ColorDialog1.ShowDialog()
-        If sCancelCheck = Windows.Forms.DialogResult.OK Then
+        If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             PieceColor.BackColor = ColorDialog1.Color
             My.Settings.LVPieceColor = ColorDialog1.Color
             Form1.layoutView.Refresh()
@@ -44,8 +42,7 @@ Public Class Settings1
     End Sub
 
     Private Sub SelectColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectColor.Click
-        Dim sCancelCheck As DialogResult = ColorDialog1.ShowDialog()
-        If sCancelCheck = Windows.Forms.DialogResult.OK Then
+        If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             SelectColor.BackColor = ColorDialog1.Color
             My.Settings.LVSelectColor = ColorDialog1.Color
             Form1.layoutView.Refresh()
@@ -53,8 +50,7 @@ Public Class Settings1
     End Sub
 
     Private Sub CompassColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CompassColor.Click
-        Dim sCancelCheck As DialogResult = ColorDialog1.ShowDialog()
-        If sCancelCheck = Windows.Forms.DialogResult.OK Then
+        If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             CompassColor.BackColor = ColorDialog1.Color
             My.Settings.LVCompassColor = ColorDialog1.Color
             Form1.layoutView.Refresh()
@@ -62,8 +58,7 @@ Public Class Settings1
     End Sub
 
     Private Sub GridColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridColor.Click
-        Dim sCancelCheck As DialogResult = ColorDialog1.ShowDialog()
-        If sCancelCheck = Windows.Forms.DialogResult.OK Then
+        If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             GridColor.BackColor = ColorDialog1.Color
             My.Settings.LVGridColor = ColorDialog1.Color
             Form1.layoutView.Refresh()
@@ -71,8 +66,7 @@ Public Class Settings1
     End Sub
 
     Private Sub ZoneColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZoneColor.Click
-        Dim sCancelCheck As DialogResult = ColorDialog1.ShowDialog()
-        If sCancelCheck = Windows.Forms.DialogResult.OK Then
+        If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ZoneColor.BackColor = ColorDialog1.Color
             My.Settings.LVZoneColor = ColorDialog1.Color
             Form1.layoutView.Refresh()
@@ -80,8 +74,7 @@ Public Class Settings1
     End Sub
 
     Private Sub TrackColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackColor.Click
-        Dim sCancelCheck As DialogResult = ColorDialog1.ShowDialog()
-        If sCancelCheck = Windows.Forms.DialogResult.OK Then
+        If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             TrackColor.BackColor = ColorDialog1.Color
             My.Settings.LVTrackColor = ColorDialog1.Color
             Form1.layoutView.Refresh()
@@ -89,8 +82,7 @@ Public Class Settings1
     End Sub
 
     Private Sub CoordColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CoordColor.Click
-        Dim sCancelCheck As DialogResult = ColorDialog1.ShowDialog()
-        If sCancelCheck = Windows.Forms.DialogResult.OK Then
+        If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             CoordColor.BackColor = ColorDialog1.Color
             My.Settings.LVCoordColor = ColorDialog1.Color
             Form1.layoutView.Refresh()
@@ -100,8 +92,7 @@ Public Class Settings1
     End Sub
 
     Private Sub GatesColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GatesColor.Click
-        Dim sCancelCheck As DialogResult = ColorDialog1.ShowDialog()
-        If sCancelCheck = Windows.Forms.DialogResult.OK Then
+        If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             GatesColor.BackColor = ColorDialog1.Color
             My.Settings.LVGatesColor = ColorDialog1.Color
             Form1.layoutView.Refresh()
